@@ -1,6 +1,14 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class FrmShutdownTests
+    Private ReadOnly Log As String = Path.GetTempFileName()
+
+    Public Sub New()
+        Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs"))
+        Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("SHUTDOWN_LOG", Log)
+    End Sub
+
     ' Clicks the named button of a new form, the picker set first if given, and returns the text of
     ' the message box that the click shows, if any.
     Private Shared Function Click(button As String, Optional picked As Date? = Nothing) As String
@@ -25,6 +33,14 @@ Public Class FrmShutdownTests
         Return shown
     End Function
 
+    Private Function Record() As String
+        Dim until As Date = Now.AddSeconds(10)
+        While New FileInfo(Log).Length = 0 AndAlso Now < until
+            Threading.Thread.Sleep(100)
+        End While
+        Return File.ReadAllText(Log)
+    End Function
+
     <Fact>
     Public Sub EscapeClosesTheProgram()
         Dim program As Process = Process.Start("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GAShutdown.exe"))
@@ -40,5 +56,38 @@ Public Class FrmShutdownTests
     <Fact>
     Public Sub OkAtThePresentTimeWarns()
         Assert.Equal("Voer een later tijdstip in!", Click("btnOK", Now))
+        Assert.Equal("", File.ReadAllText(Log))
+    End Sub
+
+    <Fact>
+    Public Sub OkPlansTheRestartAtThePickedTime()
+        Assert.Null(Click("btnOK", Now.AddMinutes(90)))
+        Dim words As String() = Record().Split(" "c)
+        Assert.Equal({"/R", "/T"}, words.Take(2))
+        Assert.InRange(CInt(words(2)), 5399, 5400)
+    End Sub
+
+    <Fact>
+    Public Sub AbortCancelsThePlannedRestart()
+        Assert.Null(Click("Button1"))
+        Assert.StartsWith("/a ", Record())
+    End Sub
+
+    <Fact>
+    Public Sub UpTimeShowsTheCounter()
+        Dim counters As New CounterCreationDataCollection From {New CounterCreationData("System Up Time", "", PerformanceCounterType.NumberOfItems64)}
+        PerformanceCounterCategory.Create("System", "", PerformanceCounterCategoryType.SingleInstance, counters)
+        Dim upTime As New PerformanceCounter("System", "System Up Time", False) With {.RawValue = 93784}
+        Using form As New GAShutdown.frmShutdown
+            form.Show()
+            Dim label As Control = form.Controls("lblUpTime")
+            Dim until As Date = Now.AddSeconds(5)
+            While label.Text = "" AndAlso Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.Equal("1 dag(en) 2 Uren 3 Minuten 4 Seconden", label.Text)
+        End Using
+        Application.DoEvents()
     End Sub
 End Class
