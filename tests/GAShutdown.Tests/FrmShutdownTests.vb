@@ -3,9 +3,12 @@
 Public Class FrmShutdownTests
     Private ReadOnly Log As String = Path.GetTempFileName()
 
-    Public Sub New()
+    Shared Sub New()
         Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs"))
         Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
+    Public Sub New()
         Environment.SetEnvironmentVariable("SHUTDOWN_LOG", Log)
     End Sub
 
