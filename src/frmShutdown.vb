@@ -14,8 +14,6 @@ Public Class frmShutdown
         ' shutdown.exe never gets a non-positive delay.
         iSeconds = DateDiff(DateInterval.Second, Now, DateTimePicker1.Value)
         If iSeconds > 0 Then
-            Dim sNow As DateTime = Now
-            sNow = sNow.AddSeconds(iSeconds)
             ' /R restarts rather than powering off; /T is the delay in seconds, e.g. 90 minutes
             ' ahead gives /T 5400.
             Shell("SHUTDOWN.EXE /R /T " & iSeconds, AppWinStyle.MinimizedFocus)
