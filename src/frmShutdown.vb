@@ -2,7 +2,7 @@ Public Class frmShutdown
     Private WithEvents Tmr As New Timer
     Dim StartTime As DateTime = DateTime.Now
     Private pc As New System.Diagnostics.PerformanceCounter("System", "System Up Time")
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmShutdown_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Tmr.Interval = 1000
         Tmr.Start()
         DateTimePicker1.Format = DateTimePickerFormat.Custom
