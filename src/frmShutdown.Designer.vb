@@ -26,7 +26,7 @@ Partial Class frmShutdown
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnAbort = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.lblUpTime = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -60,14 +60,14 @@ Partial Class frmShutdown
         Me.btnCancel.Text = "&Sluiten"
         Me.btnCancel.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btnAbort
         '
-        Me.Button1.Location = New System.Drawing.Point(14, 102)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(188, 25)
-        Me.Button1.TabIndex = 4
-        Me.Button1.Text = "Geplande Shutdown annuleren"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnAbort.Location = New System.Drawing.Point(14, 102)
+        Me.btnAbort.Name = "btnAbort"
+        Me.btnAbort.Size = New System.Drawing.Size(188, 25)
+        Me.btnAbort.TabIndex = 4
+        Me.btnAbort.Text = "Geplande Shutdown annuleren"
+        Me.btnAbort.UseVisualStyleBackColor = True
         '
         'Label1
         '
@@ -108,7 +108,7 @@ Partial Class frmShutdown
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.lblUpTime)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnAbort)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.DateTimePicker1)
@@ -127,7 +127,7 @@ Partial Class frmShutdown
     Friend WithEvents DateTimePicker1 As DateTimePicker
     Friend WithEvents btnOK As Button
     Friend WithEvents btnCancel As Button
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnAbort As Button
     Friend WithEvents Label1 As Label
     Friend WithEvents lblUpTime As Label
     Friend WithEvents Label2 As Label

@@ -21,7 +21,7 @@ Public Class frmShutdown
             MessageBox.Show("Voer een later tijdstip in!", "Waarschuwing")
         End If
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnAbort_Click(sender As Object, e As EventArgs) Handles btnAbort.Click
         ' /a aborts a restart still counting down.
         Shell("SHUTDOWN.EXE /a", AppWinStyle.MinimizedFocus)
     End Sub

@@ -72,7 +72,7 @@ Public Class FrmShutdownTests
 
     <Fact>
     Public Sub AbortCancelsThePlannedRestart()
-        Assert.Null(Click("Button1"))
+        Assert.Null(Click("btnAbort"))
         Assert.StartsWith("/a ", Record())
     End Sub
 
